@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Threading
 Public Class Cleanup
     Dim skippedfile() As String
-    Public sysdir As String = Environment.GetFolderPath(Environment.SpecialFolder.System)
+    Public sysdir As String = Environment.ExpandEnvironmentVariables("%windir%\system32")
     ''' <summary>
     ''' Drops the last nine characters, which is the length of "\system32". For example,
     ''' "C:\Windows\system32" gives "C:\Windows".
@@ -44,7 +44,7 @@ Public Class Cleanup
             If My.Computer.FileSystem.GetDriveInfo(x).DriveType = IO.DriveType.Fixed Then
                 ' The "(X:)" prefix must stay as it is, because every scan started from the drive
                 ' tab cuts the drive letter back out of characters 1 and 2.
-                Dim Lvi As ListViewItem = LVdrive.Items.Add("(" & x.Substring(0, 2) & ") " _
+                Dim Lvi As ListViewItem = LVdrive.Items.Add("(" & x.TrimEnd("\"c) & ") " _
                                             & My.Computer.FileSystem.GetDriveInfo(x).VolumeLabel)
                 ' TotalSize in bytes divided twice by 1024 gives megabytes, and assigning to
                 ' Integer rounds it. For 250,000 MB total and 50,000 MB free, the last column
@@ -197,7 +197,7 @@ Public Class Cleanup
             If My.Computer.FileSystem.GetDriveInfo(n).DriveType = IO.DriveType.Fixed Then
                 ' Each drive gets an empty placeholder child so the tree shows an expand mark.
                 ' BeforeExpand swaps it for the real subfolders on the first expand.
-                Dim tn As TreeNode = TVfolder.Nodes.Add(n, n, n, n)
+                Dim tn As TreeNode = TVfolder.Nodes.Add(n, n.Replace("/", "\"), n, n)
                 tn.Nodes.Add("")
             End If
         Next
@@ -244,7 +244,7 @@ Public Class Cleanup
         Dim aa() As String = Nothing
         Try
             ' If a folder cannot be listed, aa stays Nothing and the node simply gets no children.
-            aa = Directory.GetDirectories(node.FullPath)
+            aa = Directory.GetDirectories(node.FullPath.Replace("\\", "\"))
         Catch : End Try
         If aa Is Nothing = False Then
             For Each a As String In aa

@@ -21,9 +21,9 @@ Public Module MD
         End Get
     End Property
     Public Function strip(path As String) As String
-        ' Text after the last backslash, e.g. "C:\a\b.txt" gives "b.txt". With no backslash the
+        ' Text after the last separator, e.g. "C:\a\b.txt" gives "b.txt". With no separator the
         ' whole string comes back.
-        Return path.Substring(path.LastIndexOf("\") + 1)
+        Return IO.Path.GetFileName(path)
     End Function
     ''' <summary>
     ''' The header match ignores case. The line right after it is skipped, and collection stops at a
