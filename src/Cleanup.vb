@@ -17,6 +17,7 @@ Public Class Cleanup
     Dim zerofile As Boolean
     Dim sysfile As Boolean
     Dim rofile As Boolean
+    Dim dupall, dupskip, dupname, dupsize As Boolean
     Dim nodes As New List(Of TreeNode)
     'loadVN
     Dim str() As String = {"Thư mục này chắc đã bị xóa", "Đã tìm được {0}", _
@@ -171,13 +172,17 @@ Public Class Cleanup
         zerofile = CleanOption.CBzerofile.Checked
         sysfile = CleanOption.CBsysfile.Checked
         rofile = CleanOption.CBrofile.Checked
+        dupall = CleanOption.RBdupall.Checked
+        dupskip = CleanOption.CB3.Checked
+        dupname = CleanOption.CB1.Checked
+        dupsize = CleanOption.CB2.Checked
         filetype.Clear()
         For Each Lvi As ListViewItem In CleanOption.LVfiletype.CheckedItems
             filetype.Add(Lvi.Text.ToLower)
         Next
         skipfolder.Clear()
         For Each Lvi As ListViewItem In CleanOption.LVskipfolder.Items
-            skipfolder.Add(Lvi.Text.ToLower)
+            skipfolder.Add(Lvi.Text.ToLower.Replace("/", "\"))
         Next
         ' Skipped files are stored as one ";"-separated registry value. When that value is empty,
         ' skippedfile keeps whatever it held before.
@@ -702,8 +707,8 @@ Public Class Cleanup
                     ' RBdupall compares every file, and CB3 additionally leaves out the
                     ' skipped-file list. Otherwise only files with a common-file extension are
                     ' collected.
-                    If CleanOption.RBdupall.Checked Then
-                        If CleanOption.CB3.Checked Then
+                    If dupall Then
+                        If dupskip Then
                             getallfileskip(Directory.GetDirectoryRoot(Lvidrive.Text.Substring(1, 2)), list1)
                         Else
                             getallfile(Directory.GetDirectoryRoot(Lvidrive.Text.Substring(1, 2)), list1)
@@ -714,8 +719,8 @@ Public Class Cleanup
                 Next
             Case 1
                 For Each node As TreeNode In nodes
-                    If CleanOption.RBdupall.Checked Then
-                        If CleanOption.CB3.Checked Then
+                    If dupall Then
+                        If dupskip Then
                             getallfileskip(node.FullPath.Replace("\\", "\"), list1)
                         Else
                             getallfile(node.FullPath.Replace("\\", "\"), list1)
@@ -733,14 +738,14 @@ Public Class Cleanup
         Dim vitri As List(Of Integer)
         ' CB1 and CB2 pick the comparison. With both set it is name then size, with only CB1 it is
         ' name, and with only CB2 it is size. With neither set, nothing is listed.
-        If CleanOption.CB1.Checked And CleanOption.CB2.Checked Then
+        If dupname And dupsize Then
             For Each file In list1
                 list2.Add(Path.GetFileName(file))
             Next
             'list goc la list 1
             Dim listpam2 As New List(Of String)
-            ' First pass: for each name, every later path with the same name goes into listpam2,
-            ' but the first one does not. For names a, b, a, a, the 3rd and 4th paths are kept.
+            ' First pass: every path whose name occurs more than once goes into listpam2. For
+            ' names a, b, a, a, the 1st, 3rd and 4th paths are kept.
             ' list1 and list2 shrink together until both are empty.
             While list1.Count > 0
                 Dim ch As String = list2(0)
@@ -752,6 +757,7 @@ Public Class Cleanup
                         vitri2.Add(i)
                     End If
                 Next
+                If vitri2.Count > 1 Then listpam2.Add(list1(0))
                 ' Indexes are removed from highest to lowest, so the ones still waiting to be
                 ' removed keep pointing at the right entries.
                 For i = vitri2.Count - 1 To 0 Step -1
@@ -807,7 +813,7 @@ Public Class Cleanup
         End If
         '2
         'list goc la 1
-        If CleanOption.CB1.Checked And (False = CleanOption.CB2.Checked) Then
+        If dupname And (False = dupsize) Then
             For Each file In list1
                 list2.Add(Path.GetFileName(file))
             Next
@@ -847,7 +853,7 @@ Public Class Cleanup
         End If
         '3
         'list goc la 1
-        If Not CleanOption.CB1.Checked And CleanOption.CB2.Checked Then
+        If Not dupname And dupsize Then
             For Each file In list1
                 list3.Add(My.Computer.FileSystem.GetFileInfo(file).Length)
             Next
@@ -960,7 +966,8 @@ Public Class Cleanup
         Next
     End Function
     Public Function isskippedfolder(ByVal foldername As String) As Boolean
-        foldername = foldername.ToLower
+        ' Under Mono a folder from the tree comes as "\tmp\a/b", so both sides use "\".
+        foldername = foldername.ToLower.Replace("/", "\")
         For Each a As String In skipfolder
             ' This is a substring test on the whole path. A skip entry therefore also excludes
             ' every folder below the match, and any path that merely contains the text.
@@ -997,7 +1004,7 @@ Public Class Cleanup
         End If
     End Function
     Public Function isskippedfile(ByVal file As String) As Boolean
-        file = file.ToLower
+        file = Path.GetFileName(file).ToLower
         For Each a As String In skippedfile
             If file = a Then
                 Return True

@@ -29,6 +29,38 @@ Module Window
         Return d
     End Function
 
+    Public ReadOnly Property options As Global.Cleanup.CleanOption
+        Get
+            Return Global.Cleanup.My.MyProject.Forms.CleanOption
+        End Get
+    End Property
+
+    ''' <summary>Checks folder in the tree, opens result tab tab and scans until Scan is enabled again.</summary>
+    Public Sub scan(f As Global.Cleanup.Cleanup, tab As Integer, folder As String)
+        f.TCfolder.SelectedIndex = 1
+        Dim n = node(f, folder)
+        n.Checked = False
+        n.Checked = True
+        f.TC.SelectedIndex = tab
+        f.Butscan.PerformClick()
+        Dim till = Now.AddSeconds(30)
+        Do Until f.Butscan.Enabled OrElse Now > till
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(f.Butscan.Enabled)
+    End Sub
+
+    ''' <summary>The listed paths, in list order, with "/" for the tree's "\".</summary>
+    Public Function listed(lv As ListView) As String()
+        Return lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Replace("\", "/")).ToArray()
+    End Function
+
+    Public Sub write(file As String, text As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllText(file, text)
+    End Sub
+
     ''' <summary>Expands the folder tree down to path, as a user clicks the expand marks.</summary>
     Public Function node(f As Global.Cleanup.Cleanup, path As String) As TreeNode
         Dim n = f.TVfolder.Nodes(0)
