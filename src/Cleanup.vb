@@ -424,9 +424,9 @@ Public Class Cleanup
 #Region "del"
     Public Sub delfile(ByVal LV As ListView)
         ' RB1 deletes outright, RB2 sends to the Recycle Bin, and anything else moves the item to
-        ' the folder set in the options.
+        ' the folder set in the options. A copy of the items is walked, as Remove shifts Mono's list.
         If CleanOption.RB1.Checked Then
-            For Each Lvi As ListViewItem In LV.Items
+            For Each Lvi As ListViewItem In LV.Items.Cast(Of ListViewItem).ToArray
                 If Lvi.Checked Then
                     Try
                         File.Delete(Lvi.Text)
@@ -437,17 +437,17 @@ Public Class Cleanup
                 End If
             Next
         ElseIf CleanOption.RB2.Checked Then
-            For Each Lvi As ListViewItem In LV.Items
+            For Each Lvi As ListViewItem In LV.Items.Cast(Of ListViewItem).ToArray
                 If Lvi.Checked Then
                     Try
-                        My.Computer.FileSystem.DeleteFile(Lvi.Text, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                        FileIO.FileSystem.DeleteFile(Lvi.Text, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                         Lvi.Remove()
                     Catch : End Try
                 End If
             Next
         Else
             Dim tenfolder As String = CleanOption.TBdeltofolder.Text
-            For Each Lvi As ListViewItem In LV.Items
+            For Each Lvi As ListViewItem In LV.Items.Cast(Of ListViewItem).ToArray
                 If Lvi.Checked Then
                     Try
                         ' Overwrite is True, so if two checked files share a name, only the later
@@ -461,7 +461,7 @@ Public Class Cleanup
     End Sub
     Public Sub delfolder()
         If CleanOption.RB1.Checked Then
-            For Each Lvi As ListViewItem In LVfolder.Items
+            For Each Lvi As ListViewItem In LVfolder.Items.Cast(Of ListViewItem).ToArray
                 If Lvi.Checked Then
                     Try
                         My.Computer.FileSystem.DeleteDirectory(Lvi.Text, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -470,7 +470,7 @@ Public Class Cleanup
                 End If
             Next
         ElseIf CleanOption.RB2.Checked Then
-            For Each Lvi As ListViewItem In LVfolder.Items
+            For Each Lvi As ListViewItem In LVfolder.Items.Cast(Of ListViewItem).ToArray
                 If Lvi.Checked Then
                     Try
                         ' Only this branch reports failures; the other branches ignore them.
@@ -483,7 +483,7 @@ Public Class Cleanup
             Next
         Else
             Dim tenfolder As String = CleanOption.TBdeltofolder.Text
-            For Each Lvi As ListViewItem In LVfolder.Items
+            For Each Lvi As ListViewItem In LVfolder.Items.Cast(Of ListViewItem).ToArray
                 If Lvi.Checked Then
                     Try
                         My.Computer.FileSystem.MoveDirectory(Lvi.Text, tenfolder & "\" & My.Computer.FileSystem.GetName(Lvi.Text), True)

@@ -6,6 +6,7 @@
 ''' </summary>
 Module Window
     Public windows As String
+    Public ReadOnly stubs As String = Path.GetFullPath(AppDomain.CurrentDomain.BaseDirectory & "/../../../../stubs")
 
     Public Sub reset()
         Registry.CurrentUser.DeleteSubKeyTree("Software\VELDEDEX\RegToy", False)
@@ -14,7 +15,7 @@ Module Window
     Public Function start(Optional fresh As Boolean = True) As Global.Cleanup.Cleanup
         If fresh Then reset()
         windows = newfolder() & "/windows"
-        My.Computer.FileSystem.CopyDirectory(AppDomain.CurrentDomain.BaseDirectory & "/../../../../stubs/windows", windows)
+        My.Computer.FileSystem.CopyDirectory(stubs & "/windows", windows)
         Environment.SetEnvironmentVariable("windir", windows)
         Global.Cleanup.My.MyProject.Forms.CleanOption = Nothing
         Dim f As New Global.Cleanup.Cleanup
