@@ -99,15 +99,16 @@ Public Class ScanTests
         Dim f = Window.start()
         Try
             options.RBdupall.Checked = True
-            f.LVdrive.Items(0).Checked = True
+            f.TCfolder.SelectedIndex = 1
+            Window.node(f, "/usr").Checked = True
             f.TC.SelectedIndex = 2
             f.Butscan.PerformClick()
             Threading.Thread.Sleep(500)
             f.Butstop.PerformClick()
             Assert.True(f.Butscan.Enabled)
             Assert.False(f.Butstop.Enabled)
-            Threading.Thread.Sleep(1000)
-            Application.DoEvents()
+            Dim scan = CType(GetType(Global.Cleanup.Cleanup).GetField("scanthread", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Threading.Thread)
+            Assert.True(scan.Join(5000))
             Assert.Equal("Đang thu thập tất cả tập tin ...", f.Lbscanfilesame.Text)
         Finally
             f.Close()

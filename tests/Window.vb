@@ -62,6 +62,33 @@ Module Window
         IO.File.WriteAllText(file, text)
     End Sub
 
+    ''' <summary>
+    ''' Clicks, then runs act on the modal dialog that the click opened, from inside its message loop.
+    ''' act ends the dialog; if it throws, the dialog is closed and the error is thrown here.
+    ''' </summary>
+    Public Sub dialog(click As Action, act As Action(Of Form))
+        Dim before = Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible).ToList()
+        Dim err As Exception = Nothing, shown = False
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso Not before.Contains(x))
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               shown = True
+                               Try
+                                   act(d)
+                               Catch ex As Exception
+                                   err = ex
+                                   d.Close()
+                               End Try
+                           End Sub
+        t.Start()
+        click()
+        t.Dispose()
+        Assert.True(shown)
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
     ''' <summary>Expands the folder tree down to path, as a user clicks the expand marks.</summary>
     Public Function node(f As Global.Cleanup.Cleanup, path As String) As TreeNode
         Dim n = f.TVfolder.Nodes(0)
