@@ -26,11 +26,7 @@ Public Class OtherTests
             f.TC.SelectedIndex = 4
             f.LVscreensaver.Items(0).Selected = True
             f.Buttest.PerformClick()
-            Dim log = windows & "/screensaver.log", till = Now.AddSeconds(10)
-            Do Until IO.File.Exists(log) OrElse Now > till
-                Threading.Thread.Sleep(50)
-            Loop
-            Assert.Equal(scr, IO.File.ReadAllText(log).Trim())
+            Assert.Equal(scr, logged("screensaver.log"))
             f.Butdelscreensaver.PerformClick()
             Assert.False(IO.File.Exists(scr))
             Assert.Empty(f.LVscreensaver.Items)

@@ -62,11 +62,7 @@ Public Class ResultTests
             f.LVfile.Items(0).Selected = True
             Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
             f.Butopenfolder.PerformClick()
-            Dim log = windows & "/explorer.log", till = Now.AddSeconds(10)
-            Do Until IO.File.Exists(log) OrElse Now > till
-                Threading.Thread.Sleep(50)
-            Loop
-            Assert.Equal(d & "/a b.tmp", IO.File.ReadAllText(log).Trim().Replace("\", "/"))
+            Assert.Equal(d & "/a b.tmp", logged("explorer.log").Replace("\", "/"))
         Finally
             f.Close()
         End Try

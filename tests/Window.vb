@@ -57,6 +57,15 @@ Module Window
         Return lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Replace("\", "/")).ToArray()
     End Function
 
+    ''' <summary>What a stand-in wrote to its log in the Windows folder, once it is there.</summary>
+    Public Function logged(name As String) As String
+        Dim log = windows & "/" & name, till = Now.AddSeconds(10)
+        Do Until IO.File.Exists(log) OrElse Now > till
+            Threading.Thread.Sleep(50)
+        Loop
+        Return IO.File.ReadAllText(log).Trim()
+    End Function
+
     Public Sub write(file As String, text As String)
         Directory.CreateDirectory(Path.GetDirectoryName(file))
         IO.File.WriteAllText(file, text)
