@@ -262,23 +262,23 @@ Public Class Cleanup
 #Region "Vài tập tin khác"
     Private Sub LLbdllcache_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLbdllcache.LinkClicked
         ' The dll cache lives under the system folder, while Driver Cache and Help are under the
-        ' Windows folder. Process.Start on a folder path opens it in the shell.
+        ' Windows folder. Explorer opens the folder, given in quotes as its argument.
         If My.Computer.FileSystem.DirectoryExists(sysdir & "\dllcache") Then
-            Process.Start(sysdir & "\dllcache")
+            Process.Start("explorer.exe", """" & sysdir & "\dllcache""")
         Else
             MessageBox.Show(str(0))
         End If
     End Sub
     Private Sub LLbdrivercache_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLbdrivercache.LinkClicked
         If My.Computer.FileSystem.DirectoryExists(windir & "\Driver Cache") Then
-            Process.Start(windir & "\Driver Cache")
+            Process.Start("explorer.exe", """" & windir & "\Driver Cache""")
         Else
             MessageBox.Show(str(0))
         End If
     End Sub
     Private Sub LLbhelpfiles_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLbhelpfiles.LinkClicked
         If My.Computer.FileSystem.DirectoryExists(windir & "\Help") Then
-            Process.Start(windir & "\Help")
+            Process.Start("explorer.exe", """" & windir & "\Help""")
         Else
             MessageBox.Show(str(0))
         End If
@@ -303,7 +303,7 @@ Public Class Cleanup
 #End Region
 #Region "folder temp"
     Private Sub LLbtemp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLbtemp.LinkClicked
-        Process.Start(My.Computer.FileSystem.SpecialDirectories.Temp)
+        Process.Start("explorer.exe", """" & My.Computer.FileSystem.SpecialDirectories.Temp & """")
     End Sub
     Private Sub Butdeltemp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butdeltemp.Click
         Dim temp As String = My.Computer.FileSystem.SpecialDirectories.Temp

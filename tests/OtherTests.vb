@@ -34,4 +34,26 @@ Public Class OtherTests
             f.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Links_open_their_folder_in_explorer_or_say_it_is_gone()
+        Dim f = Window.start()
+        Try
+            Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
+            Dim click = Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.LLbdrivercache, {New LinkLabelLinkClickedEventArgs(f.LLbdrivercache.Links(0))})
+            f.TC.SelectedIndex = 4
+            click()
+            Assert.Equal(windows & "/Driver Cache", logged("explorer.log").Replace("\", "/"))
+            Directory.Delete(windows & "/Driver Cache", True)
+            Dim text = ""
+            dialog(click, Sub(m)
+                              text = m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m)
+                              m.Close()
+                          End Sub)
+            Assert.Equal("Thư mục này chắc đã bị xóa", text)
+            Assert.Equal(windows & "/Driver Cache", logged("explorer.log").Replace("\", "/"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
