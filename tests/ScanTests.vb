@@ -78,6 +78,23 @@ Public Class ScanTests
     End Sub
 
     <Fact>
+    Public Sub Duplicates_with_an_emptied_skip_file_list_are_all_listed()
+        Window.reset()
+        Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\RegToy", "CleanupSkipfile", "")
+        Dim f = Window.start(False)
+        Try
+            Dim d = Window.newfolder()
+            write(d & "/p/same.txt", "hello")
+            write(d & "/q/same.txt", "hello")
+            options.RBdupall.Checked = True
+            scan(f, 2, d)
+            Assert.Equal({d & "/p/same.txt", d & "/q/same.txt"}, listed(f.LVfilesame).OrderBy(Function(p) p))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Shortcuts_whose_target_is_missing_are_listed()
         Dim f = Window.start()
         Try
