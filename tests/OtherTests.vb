@@ -39,7 +39,6 @@ Public Class OtherTests
     Public Sub Links_open_their_folder_in_explorer_or_say_it_is_gone()
         Dim f = Window.start()
         Try
-            Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
             Dim click = Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.LLbdrivercache, {New LinkLabelLinkClickedEventArgs(f.LLbdrivercache.Links(0))})
             f.TC.SelectedIndex = 4
             click()

@@ -60,7 +60,6 @@ Public Class ResultTests
             write(d & "/a b.tmp", "1")
             scan(f, 0, d)
             f.LVfile.Items(0).Selected = True
-            Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
             f.Butopenfolder.PerformClick()
             Assert.Equal(d & "/a b.tmp", logged("explorer.log").Replace("\", "/"))
         Finally

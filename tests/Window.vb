@@ -7,6 +7,7 @@
 Module Window
     Public windows As String
     Public ReadOnly stubs As String = Path.GetFullPath(AppDomain.CurrentDomain.BaseDirectory & "/../../../../stubs")
+    ReadOnly search As String = Environment.GetEnvironmentVariable("PATH")
 
     Public Sub reset()
         Registry.CurrentUser.DeleteSubKeyTree("Software\VELDEDEX\RegToy", False)
@@ -17,6 +18,8 @@ Module Window
         windows = newfolder() & "/windows"
         My.Computer.FileSystem.CopyDirectory(stubs & "/windows", windows)
         Environment.SetEnvironmentVariable("windir", windows)
+        ' as ./start does, the stand-ins come first on PATH
+        Environment.SetEnvironmentVariable("PATH", stubs & ":" & search)
         Global.Cleanup.My.MyProject.Forms.CleanOption = Nothing
         Dim f As New Global.Cleanup.Cleanup
         f.Show()
