@@ -500,8 +500,8 @@ Public Class Cleanup
     ''' on which source tab is open.
     ''' </summary>
     Public Sub scanfile()
-        LVfile.Items.Clear()
-        Lbscanfile.Text = str(1).Replace("{0}", LVfile.Items.Count)
+        invokeui(Sub() LVfile.Items.Clear())
+        invokeui(Sub() Lbscanfile.Text = str(1).Replace("{0}", LVfile.Items.Count))
         Select Case TCfolder.SelectedIndex
             Case 0
                 For Each Lvi As ListViewItem In LVdrive.CheckedItems
@@ -530,7 +530,7 @@ Public Class Cleanup
             ' total.
             sum += lvi.SubItems(1).Text
         Next
-        Lbscanfile.Text = str(2).Replace("{0}", LVfile.Items.Count).Replace("{1}", sum)
+        invokeui(Sub() Lbscanfile.Text = str(2).Replace("{0}", LVfile.Items.Count).Replace("{1}", sum))
         stopthread()
     End Sub
     Public Sub scanjunkfile(ByVal path As String)
@@ -543,8 +543,8 @@ Public Class Cleanup
                 For Each a As String In Directory.GetFiles(path)
                     ' AndAlso reads the attributes only for files whose name already matched.
                     If isjunk(IO.Path.GetFileName(a)) AndAlso Not isstrofile(a) Then
-                        LVfile.Items.Add(a).SubItems.Add(My.Computer.FileSystem.GetFileInfo(a).Length)
-                        Lbscanfile.Text = str(1).Replace("{0}", LVfile.Items.Count)
+                        invokeui(Sub() LVfile.Items.Add(a).SubItems.Add(My.Computer.FileSystem.GetFileInfo(a).Length))
+                        invokeui(Sub() Lbscanfile.Text = str(1).Replace("{0}", LVfile.Items.Count))
                     End If
                 Next
                 For Each a As String In Directory.GetDirectories(path)
@@ -562,12 +562,12 @@ Public Class Cleanup
                     ' are zero bytes long.
                     If isjunk(IO.Path.GetFileName(a)) Then
                         If Not isstrofile(a) Then
-                            LVfile.Items.Add(a).SubItems.Add(My.Computer.FileSystem.GetFileInfo(a).Length)
-                            Lbscanfile.Text = str(1).Replace("{0}", LVfile.Items.Count)
+                            invokeui(Sub() LVfile.Items.Add(a).SubItems.Add(My.Computer.FileSystem.GetFileInfo(a).Length))
+                            invokeui(Sub() Lbscanfile.Text = str(1).Replace("{0}", LVfile.Items.Count))
                         End If
                     ElseIf zerofile AndAlso Not isstrofile(a) AndAlso My.Computer.FileSystem.GetFileInfo(a).Length = 0 Then
-                        LVfile.Items.Add(a).SubItems.Add(0)
-                        Lbscanfile.Text = str(1).Replace("{0}", LVfile.Items.Count)
+                        invokeui(Sub() LVfile.Items.Add(a).SubItems.Add(0))
+                        invokeui(Sub() Lbscanfile.Text = str(1).Replace("{0}", LVfile.Items.Count))
                     End If
                 Next
                 For Each a As String In Directory.GetDirectories(path)
@@ -579,8 +579,8 @@ Public Class Cleanup
 #End Region
 #Region "scanfolder"
     Public Sub scanfolder()
-        LVfolder.Items.Clear()
-        Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count)
+        invokeui(Sub() LVfolder.Items.Clear())
+        invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
         If RBemptyfolder.Checked Then
             Select Case TCfolder.SelectedIndex
                 Case 0
@@ -622,7 +622,7 @@ Public Class Cleanup
                     Next
             End Select
         End If
-        Lbscanfolder.Text = str(3).Replace("{0}", LVfolder.Items.Count)
+        invokeui(Sub() Lbscanfolder.Text = str(3).Replace("{0}", LVfolder.Items.Count))
         stopthread()
     End Sub
     Public Sub findemptyfolder(ByVal path As String)
@@ -636,8 +636,8 @@ Public Class Cleanup
                 For Each a As String In Directory.GetDirectories(path)
                     If Directory.GetDirectories(a).Length = 0 Then
                         If Directory.GetFiles(a).Length = 0 Then
-                            LVfolder.Items.Add(a)
-                            Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count)
+                            invokeui(Sub() LVfolder.Items.Add(a))
+                            invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
                         End If
                     Else
                         findemptyfolder(a)
@@ -652,8 +652,8 @@ Public Class Cleanup
                 For Each a As String In Directory.GetDirectories(path)
                     If Directory.GetDirectories(a).Length = 0 Then
                         If Directory.GetFiles(a).Length = 0 Then
-                            LVfolder.Items.Add(a)
-                            Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count)
+                            invokeui(Sub() LVfolder.Items.Add(a))
+                            invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
                         End If
                     Else
                         findnormalemptyfolder(a)
@@ -669,8 +669,8 @@ Public Class Cleanup
                     ' A folder with no files anywhere beneath it is listed as a whole and not
                     ' descended into. For A\B with both empty, A is listed, not B.
                     If Directory.GetFiles(a, "*", SearchOption.AllDirectories).Length = 0 Then
-                        LVfolder.Items.Add(a)
-                        Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count)
+                        invokeui(Sub() LVfolder.Items.Add(a))
+                        invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
                     Else
                         findzerofolder(a)
                     End If
@@ -683,8 +683,8 @@ Public Class Cleanup
             Try
                 For Each a As String In Directory.GetDirectories(path)
                     If Directory.GetFiles(a, "*", SearchOption.AllDirectories).Length = 0 Then
-                        LVfolder.Items.Add(a)
-                        Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count)
+                        invokeui(Sub() LVfolder.Items.Add(a))
+                        invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
                     Else
                         findnormalzerofolder(a)
                     End If
@@ -695,9 +695,9 @@ Public Class Cleanup
 #End Region
 #Region "scanfilesame"
     Public Sub scanfilesame()
-        LVfilesame.Items.Clear()
+        invokeui(Sub() LVfilesame.Items.Clear())
         ' Shown while files are being collected, before any comparing starts.
-        Lbscanfilesame.Text = str(4)
+        invokeui(Sub() Lbscanfilesame.Text = str(4))
         Dim list1 As New List(Of String)
         Dim list2 As New List(Of String)
         Dim list3 As New List(Of String)
@@ -730,7 +730,7 @@ Public Class Cleanup
                     End If
                 Next
         End Select
-        Lbscanfilesame.Text = str(1).Replace("{0}", LVfilesame.Items.Count)
+        invokeui(Sub() Lbscanfilesame.Text = str(1).Replace("{0}", LVfilesame.Items.Count))
         Dim setcolor As Color = Color.LightGreen
         Dim file As String
         Dim Lvi As ListViewItem
@@ -780,24 +780,24 @@ Public Class Cleanup
                 For i = 1 To list1.Count - 1
                     If cell = list3(i) Then
                         co = True
-                        Lvi = LVfilesame.Items.Add(list1(i))
-                        Lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(list1(i)).Length)
-                        Lvi.BackColor = setcolor
+                        invokeui(Sub() Lvi = LVfilesame.Items.Add(list1(i)))
+                        invokeui(Sub() Lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(list1(i)).Length))
+                        invokeui(Sub() Lvi.BackColor = setcolor)
                         vitri.Add(i)
                     End If
                 Next
                 ' The first entry of a group is listed after its matches. Groups alternate between
                 ' two background colours so that neighbouring groups can be told apart.
                 If co Then
-                    Lvi = LVfilesame.Items.Add(list1(0))
-                    Lvi.SubItems.Add(list3(0))
-                    Lvi.BackColor = setcolor
+                    invokeui(Sub() Lvi = LVfilesame.Items.Add(list1(0)))
+                    invokeui(Sub() Lvi.SubItems.Add(list3(0)))
+                    invokeui(Sub() Lvi.BackColor = setcolor)
                     If setcolor = Color.LightGreen Then
                         setcolor = Color.SkyBlue
                     Else
                         setcolor = Color.LightGreen
                     End If
-                    Lbscanfilesame.Text = str(1).Replace("{0}", LVfilesame.Items.Count)
+                    invokeui(Sub() Lbscanfilesame.Text = str(1).Replace("{0}", LVfilesame.Items.Count))
                     For i = vitri.Count - 1 To 0 Step -1
                         list1.RemoveAt(vitri(i))
                         list2.RemoveAt(vitri(i))
@@ -826,22 +826,22 @@ Public Class Cleanup
                 For i = 1 To list1.Count - 1
                     If cell = list2(i) Then
                         co = True
-                        Lvi = LVfilesame.Items.Add(list1(i))
-                        Lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(list1(i)).Length)
-                        Lvi.BackColor = setcolor
+                        invokeui(Sub() Lvi = LVfilesame.Items.Add(list1(i)))
+                        invokeui(Sub() Lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(list1(i)).Length))
+                        invokeui(Sub() Lvi.BackColor = setcolor)
                         vitri.Add(i)
                     End If
                 Next
                 If co Then
-                    Lvi = LVfilesame.Items.Add(list1(0))
-                    Lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(list1(0)).Length)
-                    Lvi.BackColor = setcolor
+                    invokeui(Sub() Lvi = LVfilesame.Items.Add(list1(0)))
+                    invokeui(Sub() Lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(list1(0)).Length))
+                    invokeui(Sub() Lvi.BackColor = setcolor)
                     If setcolor = Color.LightGreen Then
                         setcolor = Color.SkyBlue
                     Else
                         setcolor = Color.LightGreen
                     End If
-                    Lbscanfilesame.Text = str(1).Replace("{0}", LVfilesame.Items.Count)
+                    invokeui(Sub() Lbscanfilesame.Text = str(1).Replace("{0}", LVfilesame.Items.Count))
                     For i = vitri.Count - 1 To 0 Step -1
                         list1.RemoveAt(vitri(i))
                         list2.RemoveAt(vitri(i))
@@ -866,22 +866,22 @@ Public Class Cleanup
                 For i = 1 To list1.Count - 1
                     If cell = list3(i) Then
                         co = True
-                        Lvi = LVfilesame.Items.Add(list1(i))
-                        Lvi.SubItems.Add(list3(i))
-                        Lvi.BackColor = setcolor
+                        invokeui(Sub() Lvi = LVfilesame.Items.Add(list1(i)))
+                        invokeui(Sub() Lvi.SubItems.Add(list3(i)))
+                        invokeui(Sub() Lvi.BackColor = setcolor)
                         vitri.Add(i)
                     End If
                 Next
                 If co Then
-                    Lvi = LVfilesame.Items.Add(list1(0))
-                    Lvi.SubItems.Add(list3(0))
-                    Lvi.BackColor = setcolor
+                    invokeui(Sub() Lvi = LVfilesame.Items.Add(list1(0)))
+                    invokeui(Sub() Lvi.SubItems.Add(list3(0)))
+                    invokeui(Sub() Lvi.BackColor = setcolor)
                     If setcolor = Color.LightGreen Then
                         setcolor = Color.SkyBlue
                     Else
                         setcolor = Color.LightGreen
                     End If
-                    Lbscanfilesame.Text = str(1).Replace("{0}", LVfilesame.Items.Count)
+                    invokeui(Sub() Lbscanfilesame.Text = str(1).Replace("{0}", LVfilesame.Items.Count))
                     For i = vitri.Count - 1 To 0 Step -1
                         list1.RemoveAt(vitri(i))
                         list3.RemoveAt(vitri(i))
@@ -895,7 +895,7 @@ Public Class Cleanup
         For Each Lvi In LVfilesame.Items
             sum += Lvi.SubItems(1).Text
         Next
-        Lbscanfilesame.Text = str(2).Replace("{0}", LVfilesame.Items.Count).Replace("{1}", sum)
+        invokeui(Sub() Lbscanfilesame.Text = str(2).Replace("{0}", LVfilesame.Items.Count).Replace("{1}", sum))
         stopthread()
     End Sub
     ''' <summary>
@@ -1015,16 +1015,27 @@ Public Class Cleanup
         stopthread()
     End Sub
     Public Sub stopthread()
-        Butstop.Enabled = False
-        Butscan.Enabled = True
+        invokeui(Sub() Butstop.Enabled = False)
+        invokeui(Sub() Butscan.Enabled = True)
         ' When the scan thread calls this at the end of its own run, Abort ends that thread right
         ' here, so the button state has to be reset before it. Called from the Stop button, it
         ' ends the running scan instead.
         scanthread.Abort()
     End Sub
+    ''' <summary>
+    ''' Runs a change to the window's controls on the window's thread. The scan thread waits for
+    ''' it, so the sums at the end of a scan read the whole list.
+    ''' </summary>
+    Public Sub invokeui(ByVal change As MethodInvoker)
+        If InvokeRequired Then
+            Invoke(change)
+        Else
+            change()
+        End If
+    End Sub
     Public Sub scanshortcut()
-        LVshortcut.Items.Clear()
-        Lbshortcut.Text = str(1).Replace("{0}", LVshortcut.Items.Count)
+        invokeui(Sub() LVshortcut.Items.Clear())
+        invokeui(Sub() Lbshortcut.Text = str(1).Replace("{0}", LVshortcut.Items.Count))
         Select Case TCfolder.SelectedIndex
             Case 0
                 For Each Lvi As ListViewItem In LVdrive.CheckedItems
@@ -1035,7 +1046,7 @@ Public Class Cleanup
                     scanshortcut(node.FullPath.Replace("\\", "\"))
                 Next
         End Select
-        Lbshortcut.Text = str(5).Replace("{0}", LVshortcut.Items.Count)
+        invokeui(Sub() Lbshortcut.Text = str(5).Replace("{0}", LVshortcut.Items.Count))
         stopthread()
     End Sub
     ''' <summary>
@@ -1051,8 +1062,8 @@ Public Class Cleanup
                     ' A shortcut is listed only when it yields a target path and nothing exists
                     ' there, neither a file nor a folder.
                     If path2.Length > 0 AndAlso (Not IO.File.Exists(path2) And Not Directory.Exists(path2)) Then
-                        LVshortcut.Items.Add(file).SubItems.Add(path2)
-                        Lbshortcut.Text = str(1).Replace("{0}", LVshortcut.Items.Count)
+                        invokeui(Sub() LVshortcut.Items.Add(file).SubItems.Add(path2))
+                        invokeui(Sub() Lbshortcut.Text = str(1).Replace("{0}", LVshortcut.Items.Count))
                     End If
                 Next
                 For Each dir As String In Directory.GetDirectories(path)

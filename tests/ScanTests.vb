@@ -21,6 +21,22 @@ Public Class ScanTests
     End Sub
 
     <Fact>
+    Public Sub A_scan_with_hundreds_of_results_lists_them_all()
+        Dim f = Window.start()
+        Try
+            Dim d = Window.newfolder()
+            For i = 1 To 400
+                write(d & "/f" & i & ".tmp", "")
+            Next
+            scan(f, 0, d)
+            Assert.Equal(400, f.LVfile.Items.Count)
+            Assert.StartsWith("Có tất cả 400 tập tin", f.Lbscanfile.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Empty_folders_lowest_or_highest()
         Dim f = Window.start()
         Try
@@ -120,7 +136,11 @@ Public Class ScanTests
             Window.node(f, "/usr").Checked = True
             f.TC.SelectedIndex = 2
             f.Butscan.PerformClick()
-            Threading.Thread.Sleep(500)
+            ' the scan changes the window through its messages, so they are handled while it runs
+            Dim till = Now.AddMilliseconds(500)
+            Do Until Now > till
+                Application.DoEvents()
+            Loop
             f.Butstop.PerformClick()
             Assert.True(f.Butscan.Enabled)
             Assert.False(f.Butstop.Enabled)
