@@ -91,7 +91,7 @@ Public Class CleanOption
         End If
 
         Dim icon As Icon
-        For Each s As String In filetype.Split(New Char() {";"c}) 'Put filetype into listview
+        For Each s As String In filetype.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries) 'Put filetype into listview
             index = s.IndexOf(":")
             index2 = s.IndexOf("=")
             lvi = LVdupfile.Items.Add(s.Substring(0, index))

@@ -32,6 +32,11 @@ Public Class OptionTests
                        Next
                        options.LVskipfolder.Items(1).Selected = True
                        options.Butdelskipfolder.PerformClick()
+                       options.TC.SelectedTab = options.TPdup
+                       For Each i As ListViewItem In options.LVdupfile.Items
+                           i.Selected = True
+                       Next
+                       options.Butdeldupfile.PerformClick()
                        options.TC.SelectedTab = options.TPother
                        options.CBsysfile.Checked = True
                        options.RB3.Checked = True
@@ -50,6 +55,9 @@ Public Class OptionTests
                        Assert.Equal({skip}, listed(options.LVskipfolder))
                        Assert.True(options.CBsysfile.Checked And options.RB3.Checked)
                        Assert.Equal(target, options.TBdeltofolder.Text)
+                       ' the emptied list is read again, as at the next start
+                       options.detect()
+                       Assert.Empty(options.LVdupfile.Items)
                        options.CBrofile.Checked = True
                        options.LVskipfolder.Items.Clear()
                        o.Close()
