@@ -100,18 +100,18 @@ Public Module MD
         ByVal nicons As Integer) As Integer
     ''' <summary>
     ''' The key must contain a backslash. Only these three hives are recognised, and the subkey
-    ''' opens writable.
+    ''' opens read-only.
     ''' </summary>
     Public Function openkey(key As String) As RegistryKey
         Dim i = key.IndexOf("\")
         Dim m = key.Substring(0, i)
         Dim rr = key.Substring(i + 1)
         If m = "HKEY_CURRENT_USER" Then
-            Return Registry.CurrentUser.OpenSubKey(rr, True)
+            Return Registry.CurrentUser.OpenSubKey(rr)
         ElseIf m = "HKEY_LOCAL_MACHINE" Then
-            Return Registry.LocalMachine.OpenSubKey(rr, True)
+            Return Registry.LocalMachine.OpenSubKey(rr)
         ElseIf m = "HKEY_USERS" Then
-            Return Registry.Users.OpenSubKey(rr, True)
+            Return Registry.Users.OpenSubKey(rr)
         End If
         Return Nothing
     End Function
@@ -122,8 +122,10 @@ Public Module MD
             Dim rootk = openkey(classes & fk)
             If Not rootk Is Nothing Then
                 Dim dficon = rootk.OpenSubKey("DefaultIcon")
+                rootk.Close()
                 If Not dficon Is Nothing Then
                     Dim nm As String = dficon.GetValue("", "")
+                    dficon.Close()
                     Return MD.geticon(nm)
                 End If
             End If
