@@ -326,8 +326,11 @@ Public Class Cleanup
     Private Sub Butdelscreensaver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butdelscreensaver.Click
         Dim Lvi As ListViewItem
         For Each Lvi In LVscreensaver.SelectedItems
-            My.Computer.FileSystem.DeleteFile(Lvi.Text)
-            Lvi.Remove()
+            ' A screensaver that cannot be deleted stays in the list.
+            Try
+                My.Computer.FileSystem.DeleteFile(Lvi.Text)
+                Lvi.Remove()
+            Catch : End Try
         Next
     End Sub
 #End Region

@@ -27,6 +27,11 @@ Public Class OtherTests
             f.LVscreensaver.Items(0).Selected = True
             f.Buttest.PerformClick()
             Assert.Equal(scr, logged("screensaver.log"))
+            ' one that cannot be deleted stays listed
+            IO.File.Move(scr, scr & ".x")
+            f.Butdelscreensaver.PerformClick()
+            Assert.Single(f.LVscreensaver.Items)
+            IO.File.Move(scr & ".x", scr)
             f.Butdelscreensaver.PerformClick()
             Assert.False(IO.File.Exists(scr))
             Assert.Empty(f.LVscreensaver.Items)
