@@ -215,11 +215,12 @@ Public Class Cleanup
     Private Sub TVfolder_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TVfolder.AfterCheck
         If e.Node.Checked Then
             ' nodes keeps only checked folders that do not contain one another. Checking a folder
-            ' first unchecks every checked folder below it, using a plain substring match on the
-            ' lowercased full path. Unchecking raises AfterCheck again, which removes that node
-            ' from nodes, so the list is walked backwards while it shrinks.
+            ' first unchecks every checked folder below it, using a substring match on the
+            ' lowercased full paths, each ended by "\" so that "C:\ab" does not match "C:\abc".
+            ' Unchecking raises AfterCheck again, which removes that node from nodes, so the list is
+            ' walked backwards while it shrinks.
             For i As Integer = nodes.Count - 1 To 0 Step -1
-                If nodes(i).FullPath.ToLower.Contains(e.Node.FullPath.ToLower) Then
+                If (nodes(i).FullPath.ToLower & "\").Contains(e.Node.FullPath.ToLower & "\") Then
                     nodes(i).Checked = False
                 End If
             Next
@@ -227,7 +228,7 @@ Public Class Cleanup
             ' and not added. The nested AfterCheck then finds it absent from nodes, so Remove does
             ' nothing.
             For i As Integer = nodes.Count - 1 To 0 Step -1
-                If e.Node.FullPath.ToLower.Contains(nodes(i).FullPath.ToLower) Then
+                If (e.Node.FullPath.ToLower & "\").Contains(nodes(i).FullPath.ToLower & "\") Then
                     e.Node.Checked = False
                     Exit Sub
                 End If
