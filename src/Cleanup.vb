@@ -409,6 +409,8 @@ Public Class Cleanup
         CleanOption.ShowDialog()
     End Sub
     Private Sub Butscan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butscan.Click
+        ' Index 4 is the tab with no result list, so Scan does nothing there.
+        If TC.SelectedIndex > 3 Then Exit Sub
         ' Options are copied before the thread starts, so any changes made during a scan apply to
         ' the next one.
         detectoption()

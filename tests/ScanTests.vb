@@ -131,6 +131,10 @@ Public Class ScanTests
     Public Sub Stop_ends_a_long_scan()
         Dim f = Window.start()
         Try
+            ' the other-files tab has nothing to scan
+            f.TC.SelectedIndex = 4
+            f.Butscan.PerformClick()
+            Assert.True(f.Butscan.Enabled)
             options.RBdupall.Checked = True
             f.TCfolder.SelectedIndex = 1
             Window.node(f, "/usr").Checked = True
