@@ -640,14 +640,18 @@ Public Class Cleanup
                 ' just empty subfolders is not listed itself; its children are. For A\B with both
                 ' empty, B is listed.
                 For Each a As String In Directory.GetDirectories(path)
-                    If Directory.GetDirectories(a).Length = 0 Then
-                        If Directory.GetFiles(a).Length = 0 Then
-                            invokeui(Sub() LVfolder.Items.Add(a))
-                            invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
+                    ' A child that cannot be read is passed over, and its siblings are still
+                    ' searched.
+                    Try
+                        If Directory.GetDirectories(a).Length = 0 Then
+                            If Directory.GetFiles(a).Length = 0 Then
+                                invokeui(Sub() LVfolder.Items.Add(a))
+                                invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
+                            End If
+                        Else
+                            findemptyfolder(a)
                         End If
-                    Else
-                        findemptyfolder(a)
-                    End If
+                    Catch : End Try
                 Next
             Catch : End Try
         End If
@@ -656,14 +660,16 @@ Public Class Cleanup
         If Not isstrodir(path) AndAlso Not isskippedfolder(path) Then
             Try
                 For Each a As String In Directory.GetDirectories(path)
-                    If Directory.GetDirectories(a).Length = 0 Then
-                        If Directory.GetFiles(a).Length = 0 Then
-                            invokeui(Sub() LVfolder.Items.Add(a))
-                            invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
+                    Try
+                        If Directory.GetDirectories(a).Length = 0 Then
+                            If Directory.GetFiles(a).Length = 0 Then
+                                invokeui(Sub() LVfolder.Items.Add(a))
+                                invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
+                            End If
+                        Else
+                            findnormalemptyfolder(a)
                         End If
-                    Else
-                        findnormalemptyfolder(a)
-                    End If
+                    Catch : End Try
                 Next
             Catch : End Try
         End If
@@ -674,12 +680,14 @@ Public Class Cleanup
                 For Each a As String In Directory.GetDirectories(path)
                     ' A folder with no files anywhere beneath it is listed as a whole and not
                     ' descended into. For A\B with both empty, A is listed, not B.
-                    If Directory.GetFiles(a, "*", SearchOption.AllDirectories).Length = 0 Then
-                        invokeui(Sub() LVfolder.Items.Add(a))
-                        invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
-                    Else
-                        findzerofolder(a)
-                    End If
+                    Try
+                        If Directory.GetFiles(a, "*", SearchOption.AllDirectories).Length = 0 Then
+                            invokeui(Sub() LVfolder.Items.Add(a))
+                            invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
+                        Else
+                            findzerofolder(a)
+                        End If
+                    Catch : End Try
                 Next
             Catch : End Try
         End If
@@ -688,12 +696,14 @@ Public Class Cleanup
         If Not isstrodir(path) AndAlso Not isskippedfolder(path) Then
             Try
                 For Each a As String In Directory.GetDirectories(path)
-                    If Directory.GetFiles(a, "*", SearchOption.AllDirectories).Length = 0 Then
-                        invokeui(Sub() LVfolder.Items.Add(a))
-                        invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
-                    Else
-                        findnormalzerofolder(a)
-                    End If
+                    Try
+                        If Directory.GetFiles(a, "*", SearchOption.AllDirectories).Length = 0 Then
+                            invokeui(Sub() LVfolder.Items.Add(a))
+                            invokeui(Sub() Lbscanfolder.Text = str(1).Replace("{0}", LVfolder.Items.Count))
+                        Else
+                            findnormalzerofolder(a)
+                        End If
+                    Catch : End Try
                 Next
             Catch : End Try
         End If

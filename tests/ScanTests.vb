@@ -43,12 +43,19 @@ Public Class ScanTests
             Dim d = Window.newfolder()
             Directory.CreateDirectory(d & "/A/B")
             write(d & "/C/file.txt", "x")
+            ' with MONO_IOMAP a folder with "\" in its name cannot be read, as a protected folder
+            For i = 1 To 5
+                Directory.CreateDirectory(d & "/C/e" & i)
+                Process.Start("mkdir", """" & d & "/C/b" & i & "\x""").WaitForExit()
+            Next
+            Dim e = Enumerable.Range(1, 5).Select(Function(i) d & "/C/e" & i)
             scan(f, 1, d)
-            Assert.Equal({d & "/A/B"}, listed(f.LVfolder))
-            Assert.StartsWith("Có tất cả 1 thư mục rỗng", f.Lbscanfolder.Text)
+            Assert.Equal(e.Prepend(d & "/A/B"), listed(f.LVfolder).OrderBy(Function(p) p))
+            Assert.StartsWith("Có tất cả 6 thư mục rỗng", f.Lbscanfolder.Text)
             f.RBzerofolder.Checked = True
             scan(f, 1, d)
-            Assert.Equal({d & "/A"}, listed(f.LVfolder))
+            Assert.Equal(e.Prepend(d & "/A"), listed(f.LVfolder).OrderBy(Function(p) p))
+            Process.Start("rm", "-r """ & d & """").WaitForExit()
         Finally
             f.Close()
         End Try
