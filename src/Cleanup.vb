@@ -787,14 +787,14 @@ Public Class Cleanup
                 list3.Add(My.Computer.FileSystem.GetFileInfo(file).Length)
             Next
             Dim co As Boolean
-            Dim cell As Integer
+            Dim cell As Long
             'list1=file,list2=1,list3=1
             While list1.Count > 0
                 cell = list3(0)
                 co = False
                 vitri = New List(Of Integer)
                 For i = 1 To list1.Count - 1
-                    If cell = list3(i) Then
+                    If cell = list3(i) AndAlso list2(0) = list2(i) Then
                         co = True
                         invokeui(Sub() Lvi = LVfilesame.Items.Add(list1(i)))
                         invokeui(Sub() Lvi.SubItems.Add(My.Computer.FileSystem.GetFileInfo(list1(i)).Length))
@@ -874,7 +874,7 @@ Public Class Cleanup
                 list3.Add(My.Computer.FileSystem.GetFileInfo(file).Length)
             Next
             Dim co As Boolean
-            Dim cell As Integer
+            Dim cell As Long
             While list1.Count > 0
                 cell = My.Computer.FileSystem.GetFileInfo(list1(0)).Length
                 co = False

@@ -95,6 +95,20 @@ Public Class ScanTests
             options.CB1.Checked = False
             scan(f, 2, d)
             Assert.Equal({"/p/same.txt", "/q/same.txt"}, found())
+            ' name and size both match, not a name in one pair and the size of another, also over 2 GB
+            write(d & "/q/n.dat", "abcde")
+            options.RBdupall.Checked = True
+            options.CB1.Checked = True
+            For Each s In {"p", "q"}
+                Dim big = IO.File.Create(d & "/" & s & "/big.iso")
+                big.SetLength(3L << 30)
+                big.Close()
+            Next
+            scan(f, 2, d)
+            Assert.Equal({"/p/big.iso", "/p/same.txt", "/q/big.iso", "/q/same.txt"}, found())
+            options.CB1.Checked = False
+            scan(f, 2, d)
+            Assert.Equal({"/p/big.iso", "/p/same.txt", "/p/sp.bin", "/q/big.iso", "/q/n.dat", "/q/same.txt", "/q/sq.bin"}, found())
         Finally
             f.Close()
         End Try
