@@ -185,10 +185,12 @@ Public Class Cleanup
             skipfolder.Add(Lvi.Text.ToLower.Replace("/", "\"))
         Next
         ' Skipped files are stored as one ";"-separated registry value. When that value is empty,
-        ' skippedfile keeps whatever it held before.
+        ' no file is skipped.
         Dim skip As String = getvalue(("HKEY_CURRENT_USER\Software\VELDEDEX\RegToy"), "CleanupSkipfile", "")
         If skip > "" Then
             skippedfile = skip.Split(";")
+        Else
+            skippedfile = {}
         End If
         commonfile.Clear()
         For Each Lvi As ListViewItem In CleanOption.LVdupfile.CheckedItems

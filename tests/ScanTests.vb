@@ -126,6 +126,13 @@ Public Class ScanTests
             options.RBdupall.Checked = True
             scan(f, 2, d)
             Assert.Equal({d & "/p/same.txt", d & "/q/same.txt"}, listed(f.LVfilesame).OrderBy(Function(p) p))
+            ' a list saved and then emptied while the program runs
+            Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\RegToy", "CleanupSkipfile", "same.txt")
+            scan(f, 2, d)
+            Assert.Empty(f.LVfilesame.Items)
+            Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\RegToy", "CleanupSkipfile", "")
+            scan(f, 2, d)
+            Assert.Equal(2, f.LVfilesame.Items.Count)
         Finally
             f.Close()
         End Try
