@@ -522,7 +522,8 @@ Public Class Cleanup
                     End If
                 Next
             Case 1
-                For Each node As TreeNode In nodes
+                ' A copy of nodes is walked, as the tree can still be checked while the scan runs.
+                For Each node As TreeNode In nodes.ToArray
                     If Not zerofile Then
                         ' A drive node's text already ends in "\", so a child's FullPath comes out
                         ' as "C:\\Windows". Collapsing the doubled separator gives "C:\Windows".
@@ -602,7 +603,7 @@ Public Class Cleanup
                         End If
                     Next
                 Case 1
-                    For Each node As TreeNode In nodes
+                    For Each node As TreeNode In nodes.ToArray
                         If sysfile Or rofile Then
                             findnormalemptyfolder(node.FullPath.Replace("\\", "\"))
                         Else
@@ -621,7 +622,7 @@ Public Class Cleanup
                         End If
                     Next
                 Case 1
-                    For Each node As TreeNode In nodes
+                    For Each node As TreeNode In nodes.ToArray
                         If sysfile Or rofile Then
                             findnormalzerofolder(node.FullPath.Replace("\\", "\"))
                         Else
@@ -736,7 +737,7 @@ Public Class Cleanup
                     End If
                 Next
             Case 1
-                For Each node As TreeNode In nodes
+                For Each node As TreeNode In nodes.ToArray
                     If dupall Then
                         If dupskip Then
                             getallfileskip(node.FullPath.Replace("\\", "\"), list1)
@@ -1060,7 +1061,7 @@ Public Class Cleanup
                     scanshortcut(Directory.GetDirectoryRoot(Lvi.Text.Substring(1, 2)))
                 Next
             Case 1
-                For Each node As TreeNode In nodes
+                For Each node As TreeNode In nodes.ToArray
                     scanshortcut(node.FullPath.Replace("\\", "\"))
                 Next
         End Select

@@ -28,6 +28,9 @@ Public Class ScanTests
             For i = 1 To 400
                 write(d & "/f" & i & ".tmp", "")
             Next
+            ' a folder checked in the tree while the scan runs is left to the next scan
+            Dim other = Window.node(f, Window.newfolder())
+            AddHandler f.Lbscanfile.TextChanged, Sub() If f.LVfile.Items.Count = 1 AndAlso Not other.Checked Then other.Checked = True
             scan(f, 0, d)
             Assert.Equal(400, f.LVfile.Items.Count)
             Assert.StartsWith("Có tất cả 400 tập tin", f.Lbscanfile.Text)
