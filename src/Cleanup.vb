@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 Imports System.IO
 Imports System.Threading
 Public Class Cleanup
-    Dim skippedfile() As String = {}
+    Dim skippedfile() As String
     Public sysdir As String = Environment.ExpandEnvironmentVariables("%windir%\system32")
     ''' <summary>
     ''' Drops the last nine characters, which is the length of "\system32". For example,
