@@ -30,7 +30,6 @@ Public Module MD
     ''' line "END", which adds an empty last entry.
     ''' </summary>
     Public Function loadgeneralword(language As String) As String()
-        Dim line As Integer
         Dim sl = New List(Of String)
         Dim sr = System.IO.File.OpenText(My.Application.Info.DirectoryPath & "\Language\" & language & ".txt")
         Do Until sr.ReadLine().ToUpper() = "[GENERAL]"
@@ -42,7 +41,6 @@ Public Module MD
             ' Drops the first three characters, e.g. "01=Open" gives "Open". A line shorter than
             ' three characters throws.
             sl.Add(s.Substring(3))
-            line += 1
         Loop Until s = "END"
         sr.Close()
         Return sl.ToArray
@@ -67,9 +65,7 @@ Public Module MD
         EI(pt, inx, large, 0, 1)
         ' A handle of 0 means no icon was extracted.
         If large > 0 Then
-            Dim large2 = New IntPtr(large)
-            Dim newicon = Icon.FromHandle(large2)
-            Return newicon
+            Return Icon.FromHandle(New IntPtr(large))
         End If
         Return Nothing
     End Function
@@ -86,9 +82,7 @@ Public Module MD
         End If
         EI(pt, inx, large, 0, 1)
         If large > 0 Then
-            Dim large2 As IntPtr = New IntPtr(large)
-            Dim newicon = Icon.FromHandle(large2)
-            Return newicon
+            Return Icon.FromHandle(New IntPtr(large))
         End If
         Return dficon
     End Function
