@@ -189,7 +189,7 @@ Public Module MD
         End If
         Return ""
     End Function
-    Private Declare Auto Function SetProcessWorkingSetSize Lib "kernel32.dll" Alias "SetProcessWorkingSetSize" (ByVal ByValprocHandle As IntPtr, ByVal min As Integer, ByVal max As Integer) As Boolean
+    Private Declare Auto Function SetProcessWorkingSetSize Lib "kernel32.dll" Alias "SetProcessWorkingSetSize" (ByVal procHandle As IntPtr, ByVal min As Integer, ByVal max As Integer) As Boolean
 
     Public Sub SetProcessWorkingSetSize()
         Try
