@@ -19,8 +19,8 @@ Public Class Skipfile
 
     Private Sub Butsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butsave.Click
         Dim b = ""
-        For Each i As ListViewItem In LV.Items
-            b += i.Text + ";"
+        For Each lvi As ListViewItem In LV.Items
+            b += lvi.Text + ";"
         Next
         ' Drops the trailing separator, so an empty list saves an empty string.
         If b > "" Then b = b.Remove(b.Length - 1)
@@ -32,8 +32,8 @@ Public Class Skipfile
     End Sub
 
     Private Sub Butdel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butdel.Click
-        For Each str As ListViewItem In LV.SelectedItems
-            str.Remove()
+        For Each lvsi As ListViewItem In LV.SelectedItems
+            lvsi.Remove()
         Next
     End Sub
 
