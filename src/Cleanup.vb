@@ -186,7 +186,7 @@ Public Class Cleanup
         Next
         ' Skipped files are stored as one ";"-separated registry value. When that value is empty,
         ' no file is skipped.
-        Dim skip As String = getvalue(("HKEY_CURRENT_USER\Software\VELDEDEX\RegToy"), "CleanupSkipfile", "")
+        Dim skip As String = getvalue("HKEY_CURRENT_USER\Software\VELDEDEX\RegToy", "CleanupSkipfile", "")
         If skip > "" Then
             skippedfile = skip.Split(";")
         Else
